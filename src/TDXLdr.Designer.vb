@@ -23,6 +23,7 @@ Partial Class TDXLdr
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Btn_SelectQS = New System.Windows.Forms.Button()
+        Me.Btn_StartTrade = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Btn_SelectQS
@@ -34,11 +35,21 @@ Partial Class TDXLdr
         Me.Btn_SelectQS.Text = "选择券商"
         Me.Btn_SelectQS.UseVisualStyleBackColor = True
         '
+        'Btn_StartTrade
+        '
+        Me.Btn_StartTrade.Location = New System.Drawing.Point(118, 12)
+        Me.Btn_StartTrade.Name = "Btn_StartTrade"
+        Me.Btn_StartTrade.Size = New System.Drawing.Size(100, 30)
+        Me.Btn_StartTrade.TabIndex = 1
+        Me.Btn_StartTrade.Text = "启动交易"
+        Me.Btn_StartTrade.UseVisualStyleBackColor = True
+        '
         'TDXLdr
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(230, 54)
         Me.Controls.Add(Me.Btn_SelectQS)
+        Me.Controls.Add(Me.Btn_StartTrade)
         Me.Font = New System.Drawing.Font("微软雅黑", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
@@ -49,4 +60,5 @@ Partial Class TDXLdr
 
     End Sub
     Friend WithEvents Btn_SelectQS As System.Windows.Forms.Button
+    Friend WithEvents Btn_StartTrade As System.Windows.Forms.Button
 End Class

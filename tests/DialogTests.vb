@@ -113,4 +113,35 @@ Public Class DialogTests
         Assert.Equal(Result, F.DialogResult)
         Assert.Equal("changed", File.ReadAllText(Path.Combine(Dir, "Connect.cfg")))
     End Sub
+
+    <Fact>
+    Public Sub StartButtonRunsTradingClient()
+        Dim Dir As String = NewClientDir(Conn)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tc.exe"), Path.Combine(Dir, "Tc.exe"))
+        Using Main As New TDXLdr.TDXLdr
+            Main.Show()
+            CType(Find(Main, "Btn_StartTrade"), Button).PerformClick()
+        End Using
+        Dim Log As String = Path.Combine(Dir, "Tc.log")
+        For I As Integer = 1 To 100
+            If File.Exists(Log) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("Tc connects with QSID=gtja" & vbCrLf, File.ReadAllText(Log))
+    End Sub
+
+    <Fact>
+    Public Sub StartButtonWithoutTradingClientSaysSo()
+        NewClientDir(Conn)
+        Dim Message As Form = Nothing
+        Using Main As New TDXLdr.TDXLdr
+            Main.Show()
+            OnModal(Sub(F)
+                        Message = F
+                        F.Close()
+                    End Sub)
+            CType(Find(Main, "Btn_StartTrade"), Button).PerformClick()
+        End Using
+        Assert.NotNull(Message)
+    End Sub
 End Class
