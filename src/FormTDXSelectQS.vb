@@ -39,9 +39,9 @@ Public Class FormTDXSelectQS
             Dim CurrentItemIndex As Integer = Lsv_QS.SelectedIndices.Item(0)
             If CurrentItemIndex <> CurrentQSIndex Then
                 Dim SelectQSName As String = Lsv_QS.SelectedItems.Item(0).Text.Split(" ")(1)
-                ' Without an existing QSID= entry nothing matches and the file is rewritten
-                ' unchanged.
+                ' Without an existing QSID= entry, one is added as the last line.
                 Dim NewText As String = CurrentConnectText.Replace("QSID=" & CurrentQSName, "QSID=" & SelectQSName)
+                If Not CurrentConnectText.Contains("QSID=") Then NewText = If(CurrentConnectText = "" OrElse CurrentConnectText.EndsWith(vbLf), CurrentConnectText, CurrentConnectText & vbCrLf) & "QSID=" & SelectQSName & vbCrLf
                 GetOrSetTextFile(AppStartupDir, "Set", DirTradeTDX, FileTradeTDXConn, NewText)
             End If
         End If
@@ -57,7 +57,7 @@ Public Class FormTDXSelectQS
   
     ''' <summary>
     ''' Paths join as AppStartupDir\Dir\File, so the defaults give ".\\.\\QSLB.txt". Any exception
-    ''' returns ValueSet_Or_DefValueGet.
+    ''' is shown in a message box and returns ValueSet_Or_DefValueGet.
     ''' </summary>
     Public Function GetOrSetTextFile(ByVal AppStartupDir As String, GetOrSet As String, ByVal Dir As String, ByVal File As String, Optional ValueSet_Or_DefValueGet As String = "", Optional isAppend As Boolean = False, Optional CreatDir As Boolean = True, Optional CreatFile As Boolean = True) As String
         Try
@@ -85,6 +85,7 @@ Public Class FormTDXSelectQS
             End With
         Catch ex As Exception
             Dim msg As String = System.Reflection.MethodBase.GetCurrentMethod().Name & " 抛出异常：" & ex.Message
+            MsgBox(msg)
             Return ValueSet_Or_DefValueGet
         End Try
     End Function

@@ -66,6 +66,19 @@ Public Class DialogTests
         CType(Find(F, "Btn_OK"), Button).PerformClick()
         Assert.Equal(DialogResult.OK, F.DialogResult)
         Assert.Equal(Conn.Replace("gtja", "zszq"), File.ReadAllText(Path.Combine(Dir, "Connect.cfg")))
+
+        ' With Connect.cfg locked, OK says that saving failed.
+        Dim Message As Form = Nothing
+        F = ShowSelectQS()
+        Using Lock As New FileStream(Path.Combine(Dir, "Connect.cfg"), FileMode.Open, FileAccess.Read, FileShare.None)
+            OnModal(Sub(M)
+                        Message = M
+                        M.Close()
+                    End Sub)
+            CType(Find(F, "Lsv_QS"), ListView).Items(1).Selected = True
+            CType(Find(F, "Btn_OK"), Button).PerformClick()
+        End Using
+        Assert.NotNull(Message)
     End Sub
 
     <Fact>
@@ -80,13 +93,13 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ConnectCfgWithoutQSIDOrWithUnlistedQSID()
-        Dim Plain As String = "[HQ]" & vbCrLf & "Port=7709" & vbCrLf
+        Dim Plain As String = "[HQ]" & vbCrLf & "Port=7709"
         Dim Dir As String = NewClientDir(Plain)
         Dim F = ShowSelectQS()
         Assert.Equal("当前券商：", Find(F, "Lbl_CurrentQS").Text)
         CType(Find(F, "Lsv_QS"), ListView).Items(0).Selected = True
         CType(Find(F, "Btn_OK"), Button).PerformClick()
-        Assert.Equal(Plain, File.ReadAllText(Path.Combine(Dir, "Connect.cfg")))
+        Assert.Equal(Plain & vbCrLf & "QSID=zszq" & vbCrLf, File.ReadAllText(Path.Combine(Dir, "Connect.cfg")))
 
         Dir = NewClientDir(Conn.Replace("gtja", "abcd"))
         F = ShowSelectQS()
