@@ -17,7 +17,7 @@ Public Class FormTDXSelectQS
             ' Rows with a lowercase x or no space are skipped; the item key is the second
             ' space-separated token.
             If Not OneRow.Contains("x") AndAlso OneRow.Contains(" ") Then
-                Lsv_QS.Items.Add(OneRow.ToString.Split(" ")(1), OneRow.ToString, 0)
+                Lsv_QS.Items.Add(OneRow.Split(" ")(1), OneRow, 0)
             End If
 
         Next
