@@ -74,7 +74,7 @@ Public Class FormTDXSelectQS
                 If Not .FileExists(File) Then
                     If CreatFile Then
                         .WriteAllText(File, ValueSet_Or_DefValueGet, isAppend, System.Text.Encoding.Default)
-                        Return If(GetOrSet = "Get", ValueSet_Or_DefValueGet, ValueSet_Or_DefValueGet)
+                        Return ValueSet_Or_DefValueGet
                     Else
                         Return ValueSet_Or_DefValueGet
                     End If
